@@ -13,6 +13,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class bloodbank_bloodbankparametersetting_aspx
         Inherits Global.BloodBank_BloodBankParameterSetting
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -973,7 +974,7 @@ Namespace ASP
             ' then DRPhospital, DRPBBCounter, btnBBCounterAdd and rptHospitalCounters stay
             ' Nothing.
             panel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control24))
-            CType(panel, IAttributeAccessor).SetAttribute("style", "width: 98%;")
+            If TypeOf CObj(panel) Is IAttributeAccessor Then CType(CObj(panel), IAttributeAccessor).SetAttribute("style", "width: 98%;")
             panel.ID = "UpdHsptlCuntr"
             Return panel
         End Function
@@ -1172,7 +1173,7 @@ Namespace ASP
             ' The same holds here: every field from hidBilCounterpresent through btSave is
             ' assigned only once this template is instantiated.
             panel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control9))
-            CType(panel, IAttributeAccessor).SetAttribute("style", "width: 99%; height: 100%; box-sizing: border-box; margin-top: 0px !important;")
+            If TypeOf CObj(panel) Is IAttributeAccessor Then CType(CObj(panel), IAttributeAccessor).SetAttribute("style", "width: 99%; height: 100%; box-sizing: border-box; margin-top: 0px !important;")
             panel.ID = "UpdParameter"
             Return panel
         End Function
