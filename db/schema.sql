@@ -1,4 +1,5 @@
 -- The tables of the blood bank parameter settings screen and the master rows it lists.
+SET client_min_messages = warning;
 CREATE TABLE IF NOT EXISTS hospital (mh_code varchar(20) PRIMARY KEY, mhc_desc varchar(200));
 -- Outlets (blood bank bill counters) and OP counters belong to a hospital.
 CREATE TABLE IF NOT EXISTS outlet (ou_code varchar(20) PRIMARY KEY, ouc_desc varchar(200), mh_code varchar(20));
