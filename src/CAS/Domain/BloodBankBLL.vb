@@ -51,17 +51,17 @@ Namespace CAS.Domain
                 String.Join(", ", ParameterFields.Select(Function(name) "EXCLUDED." & name)) & ")"
             Using connection As NpgsqlConnection = Connect(), transaction As NpgsqlTransaction = connection.BeginTransaction()
                 Command(connection, sql, values.ToArray()).ExecuteNonQuery()
-                If dto.HsptlOutlts Is Nothing Then
+                Dim mappings As List(Of CAS.Core.HsptlOutltDto) = dto.HsptlOutlts
+                If mappings Is Nothing Then
                     Command(connection, "DELETE FROM bb_hospital_outlet WHERE mh_code = @p0", {hoCode}).ExecuteNonQuery()
-                    If dto.DefaultBBCounter IsNot Nothing Then
-                        Command(connection, "INSERT INTO bb_hospital_outlet (mh_code, ou_code) VALUES (@p0, @p1)", {hoCode, dto.DefaultBBCounter}).ExecuteNonQuery()
-                    End If
+                    mappings = New List(Of CAS.Core.HsptlOutltDto)
+                    If dto.DefaultBBCounter IsNot Nothing Then mappings.Add(New CAS.Core.HsptlOutltDto With {.MHCODE = hoCode, .OUCODE = dto.DefaultBBCounter})
                 Else
                     Command(connection, "DELETE FROM bb_hospital_outlet", {}).ExecuteNonQuery()
-                    For Each mapping As CAS.Core.HsptlOutltDto In dto.HsptlOutlts
-                        Command(connection, "INSERT INTO bb_hospital_outlet (mh_code, ou_code) VALUES (@p0, @p1)", {mapping.MHCODE, mapping.OUCODE}).ExecuteNonQuery()
-                    Next
                 End If
+                For Each mapping As CAS.Core.HsptlOutltDto In mappings
+                    Command(connection, "INSERT INTO bb_hospital_outlet (mh_code, ou_code) VALUES (@p0, @p1)", {mapping.MHCODE, mapping.OUCODE}).ExecuteNonQuery()
+                Next
                 transaction.Commit()
             End Using
             Return True
