@@ -121,9 +121,9 @@ Partial Class BloodBank_BloodBankParameterSetting
                 .Infectionstypes = SelInfectionParameter.Value.Trim()
                 Dim oclsSettings As New CAS.Domain.SettingsBLL
                 If Not oclsSettings.GetHospitalSettings.CentralHospital Then
-                    ' A non-central hospital saves one counter and no mapping list. The central
-                    ' branch does the reverse.
-                    .DefaultBBCounter = DRPnoMhBBCounter.SelectedValue
+                    ' A non-central hospital saves one counter, none with the placeholder chosen,
+                    ' and no mapping list. The central branch does the reverse.
+                    If DRPnoMhBBCounter.SelectedIndex > 0 Then .DefaultBBCounter = DRPnoMhBBCounter.SelectedValue
                     .HsptlOutlts = Nothing
                 Else
                     .DefaultBBCounter = Nothing
@@ -157,12 +157,13 @@ Partial Class BloodBank_BloodBankParameterSetting
                 .Ptcode = IIf(ddlPatientType.SelectedValue <> "0", ddlPatientType.SelectedValue, "Null") 'CAS-11081-R4J7C2 type in paramter settings
                 .Otpindonorreg = IIf(ddlSendOtp.Value <> "0", ddlSendOtp.Value, "Null") 'CAS-10436-R8S2R1
             End With
-            ' On success, counters and fields are reloaded from the store so the page shows what
-            ' was saved. If this returns False, no message is shown.
+            ' On success, counters, fields and the bag format note are reloaded from the store so
+            ' the page shows what was saved. If this returns False, no message is shown.
             If oClsBloodBankBLL.SaveParameter(oClsBloodBankParamSetingDTO, Trim(Session("HoCode"))) Then
                 loadCounters()
 
                 FormParameter()
+                ShowBagFormatInfo()
                 _genFn.RunScript(Me, "parent.updatetheHome();", True)
                 _genFn.RunScript(Me, "ShowError('Info','Parameter Saved Successfully ');", True)
             End If

@@ -51,6 +51,12 @@ Public Class PageTests
         Assert.Equal("PT1", row("ptcode"))
         Assert.Equal("OU2", Sql("SELECT ou_code FROM bb_hospital_outlet WHERE mh_code = @p0", HoCode).Rows(0)(0))
         Assert.Equal("12.5", page.Value("txtHemoLower"))
+        Assert.Contains("format :<br/>Whole&nbsp;Blood&nbsp;Bag&nbsp;Number)", html)
+
+        ' The placeholder saves no counter, and the screen still opens afterwards.
+        page.Post(Saving("DRPnoMhBBCounter", "--Select--"))
+        Assert.Empty(Sql("SELECT * FROM bb_hospital_outlet").Rows)
+        Assert.DoesNotContain("Something Wrong Happens", New Browser().Open())
     End Sub
 
     <Fact>
