@@ -13,7 +13,6 @@ Partial Class BloodBank_BloodBankParameterSetting
     ''' </summary>
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not Page.IsPostBack Then
-            Dim lst As New ListItem
             ' The combos must be bound before FormParameter selects stored values in them.
             FillCombo()
             ' FormParameter runs before loadCounters, which rebinds DRPnoMhBBCounter.
@@ -37,7 +36,7 @@ Partial Class BloodBank_BloodBankParameterSetting
     End Sub
     Private Sub FillCombo()
         Dim oclsBloodBankBLL As New CAS.Domain.BloodBankBLL
-        Dim dtTemp As New DataTable
+        Dim dtTemp As DataTable
         dtTemp = oclsBloodBankBLL.GetBleedingTypes("", "")
         cmbDefaultBledType.DataSource = dtTemp
         cmbDefaultBledType.DataTextField = "TypeName"
@@ -175,7 +174,7 @@ Partial Class BloodBank_BloodBankParameterSetting
     Private Sub FormParameter()
         Try
             Dim oClsBloodBankBLL As New CAS.Domain.BloodBankBLL
-            Dim oClsBloodBankParamSetingDTO As New CAS.Core.BloodBankParamSetingDTO
+            Dim oClsBloodBankParamSetingDTO As CAS.Core.BloodBankParamSetingDTO
             oClsBloodBankParamSetingDTO = oClsBloodBankBLL.GetBloodBankParaMeterSettings(Trim(Session("HoCode")))
             With oClsBloodBankParamSetingDTO
                 ' Zero is shown as blank. Saving a blank field parses back to 0, so an unset value
@@ -228,8 +227,8 @@ Partial Class BloodBank_BloodBankParameterSetting
     Sub loadCounters()
         Try
             Dim oclBloodBankBLL As New CAS.Domain.BloodBankBLL
-            Dim dv As New DataView
-            Dim dtTemp As New DataTable
+            Dim dv As DataView
+            Dim dtTemp As DataTable
             dtTemp = oclBloodBankBLL.GetHospitals()
             DRPhospital.Items.Clear()
             DRPhospital.DataSource = dtTemp
@@ -238,11 +237,10 @@ Partial Class BloodBank_BloodBankParameterSetting
             DRPhospital.DataBind()
             ' Insert(index, text) gives the placeholder the value "--Select--", not "0", so the
             ' code here checks it by SelectedIndex 0.
-            DRPhospital.Items.Insert(CType("0", Integer), "--Select--")
+            DRPhospital.Items.Insert(0, "--Select--")
             ' setDefaultOutLet reads this selection to look up the default outlet.
             DRPhospital.SelectedValue = Trim(Session("HoCode"))
 
-            dtTemp = New DataTable
             dtTemp = oclBloodBankBLL.GetAllOutLets("", Trim(Session("HoCode")))
             'CAS - 5251 - Sort OUC_Desc asc order
             dv = dtTemp.DefaultView
@@ -253,17 +251,16 @@ Partial Class BloodBank_BloodBankParameterSetting
             DRPBBCounter.DataTextField = "OUC_DESC"
             DRPBBCounter.DataValueField = "OU_CODE"
             DRPBBCounter.DataBind()
-            DRPBBCounter.Items.Insert(CType("0", Integer), "--Select--")
+            DRPBBCounter.Items.Insert(0, "--Select--")
             DRPnoMhBBCounter.Items.Clear()
             DRPnoMhBBCounter.DataSource = dv
             DRPnoMhBBCounter.DataTextField = "OUC_DESC"
             DRPnoMhBBCounter.DataValueField = "OU_CODE"
             DRPnoMhBBCounter.DataBind()
-            DRPnoMhBBCounter.Items.Insert(CType("0", Integer), "--Select--")
+            DRPnoMhBBCounter.Items.Insert(0, "--Select--")
             ' This must run after DRPhospital is selected and both counter lists are bound,
             ' because it reads the hospital and sets a selection in one of the lists.
             setDefaultOutLet()
-            dtTemp = New DataTable
             dtTemp = oclBloodBankBLL.GetHospitalBillcounterMappingInfo("")
             ' Binding Nothing clears the old repeater rows when no mappings exist.
             If dtTemp.Rows.Count > 0 Then
@@ -321,9 +318,6 @@ Partial Class BloodBank_BloodBankParameterSetting
         Try
             Dim dt1 As New DataTable
             Dim r1 As DataRow
-            Dim ro As Integer = 0
-            Dim c As Integer = 0
-            Dim chkDup As Boolean = False
             dt1.Columns.Add("MH_CODE")
             dt1.Columns.Add("MHC_DESC")
             dt1.Columns.Add("OU_CODE")
